@@ -321,8 +321,8 @@ Public Class TelvoRiar
         Dim cFolder As String()
         Dim sFileName As String, sFolderName As String
         For i = 0 To cFiles.Length - 1
-            ' The file name is the text after the last backslash.
-            sFileName = cFiles(i).Substring(cFiles(i).LastIndexOf("\") + 1)
+            ' The file name is the last part of the path, after the system's separator.
+            sFileName = System.IO.Path.GetFileName(cFiles(i))
             If bOverWrite Or Not System.IO.File.Exists(sDestPath & "\" & sFileName) Then
                 System.IO.File.Copy(cFiles(i), sDestPath & "\" & sFileName, True)
                 If ToolStripProgressBar1.Value <= ToolStripProgressBar1.Maximum Then
@@ -336,7 +336,7 @@ Public Class TelvoRiar
                 ' Skips a direct subfolder that is itself the destination. Copying C:\A into
                 ' C:\A\B therefore does not recurse into B, its own output.
                 If cFolder(i) <> sDestPath Then
-                    sFolderName = cFolder(i).Substring(cFolder(i).LastIndexOf("\") + 1)
+                    sFolderName = System.IO.Path.GetFileName(cFolder(i))
                     CopyFolder(cFolder(i), sDestPath & "\" & sFolderName, True, bOverWrite)
                 End If
             Next
