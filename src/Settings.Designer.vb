@@ -190,7 +190,7 @@ Partial Class Settings
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "Settings"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Settings"
         Me.ResumeLayout(False)
         Me.PerformLayout()
