@@ -262,10 +262,12 @@ Public Class TelvoRiar
         DisableUpdate = oIniDatei.WertLesen("Option", "Update", "", 1024)
 
         Dim sFileVersion As FileVersionInfo
-        ' The detected version is the FileVersion of Configure.exe in FMGSFolder. The user can
-        ' edit it before updating.
-        sFileVersion = FileVersionInfo.GetVersionInfo(FMGSFolder & "\Configure.exe")
-        NewVersion = sFileVersion.FileVersion
+        ' The detected version is the FileVersion of Configure.exe in FMGSFolder. Without that file
+        ' the box stays empty. The user can edit or fill it in before updating.
+        If File.Exists(FMGSFolder & "\Configure.exe") Then
+            sFileVersion = FileVersionInfo.GetVersionInfo(FMGSFolder & "\Configure.exe")
+            NewVersion = sFileVersion.FileVersion
+        End If
         TextBox1.Text = NewVersion
         MyComputer = System.Environment.MachineName
         ToolStripProgressBar1.Minimum = 0

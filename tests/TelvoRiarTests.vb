@@ -9,6 +9,13 @@ Public Class TelvoRiarTests
             Assert.Equal("1.0.3.0", oForm.TextBox1.Text)
             Assert.True(HasAircraft)
         End Using
+        ' A FMGSFolder that does not exist still shows the window, with the box empty to fill in.
+        Directory.Delete(Anlegen() & "/FMGS", True)
+        NewVersion = ""
+        Using oForm = Zeigen()
+            Assert.Equal("", oForm.TextBox1.Text)
+            Assert.True(oForm.Visible)
+        End Using
     End Sub
 
     <Fact>
