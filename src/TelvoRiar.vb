@@ -63,6 +63,7 @@ Public Class TelvoRiar
             ' The file count sets the progress bar maximum, one step per file copied by
             ' CopyFolder.
             Dim dirInfo As New IO.DirectoryInfo(FMGSFolder)
+            FileCount = 0
             If My.Computer.FileSystem.DirectoryExists(FMGSFolder) Then
                 Rekursiv(dirInfo)
             End If
@@ -70,6 +71,7 @@ Public Class TelvoRiar
 
             ' A starter.ini in the backup folder is taken as the sign that an earlier backup
             ' exists.
+            NotEmpty = False
             If My.Computer.FileSystem.FileExists(BackupFolder & "\starter.ini") Then
                 NotEmpty = True
             End If
@@ -327,7 +329,7 @@ Public Class TelvoRiar
             sFileName = System.IO.Path.GetFileName(cFiles(i))
             If bOverWrite Or Not System.IO.File.Exists(sDestPath & "\" & sFileName) Then
                 System.IO.File.Copy(cFiles(i), sDestPath & "\" & sFileName, True)
-                If ToolStripProgressBar1.Value <= ToolStripProgressBar1.Maximum Then
+                If ToolStripProgressBar1.Value < ToolStripProgressBar1.Maximum Then
                     ToolStripProgressBar1.Value = ToolStripProgressBar1.Value + 1
                 End If
             End If
