@@ -12,7 +12,7 @@ Public Class TelvoRiar
         [Error]
     End Enum
 
-    Private Sub ButtonItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Settings.ShowDialog()
     End Sub
 
