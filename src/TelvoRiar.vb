@@ -263,12 +263,12 @@ Public Class TelvoRiar
         WinMergeFolder = oIniDatei.WertLesen("Folder", "WinMergeFolder", "", 1024)
         DisableUpdate = oIniDatei.WertLesen("Option", "Update", "", 1024)
 
-        Dim sFileVersion As FileVersionInfo
+        Dim oFileVersion As FileVersionInfo
         ' The detected version is the FileVersion of Configure.exe in FMGSFolder. Without that file
         ' the box stays empty. The user can edit or fill it in before updating.
         If File.Exists(FMGSFolder & "\Configure.exe") Then
-            sFileVersion = FileVersionInfo.GetVersionInfo(FMGSFolder & "\Configure.exe")
-            NewVersion = sFileVersion.FileVersion
+            oFileVersion = FileVersionInfo.GetVersionInfo(FMGSFolder & "\Configure.exe")
+            NewVersion = oFileVersion.FileVersion
         End If
         TextBox1.Text = NewVersion
         MyComputer = System.Environment.MachineName
