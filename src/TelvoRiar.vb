@@ -243,9 +243,7 @@ Public Class TelvoRiar
     ''' </summary>
     Private Sub Rekursiv(ByVal oDir As IO.DirectoryInfo)
         For Each oFile As IO.FileInfo In oDir.GetFiles
-            With oFile
-                FileCount = FileCount + 1
-            End With
+            FileCount = FileCount + 1
         Next
 
         For Each oSubdir As IO.DirectoryInfo In oDir.GetDirectories
