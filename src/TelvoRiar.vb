@@ -38,7 +38,7 @@ Public Class TelvoRiar
         Try
             ' The version text becomes part of the backup path, so it may not be empty.
             If TextBox1.Text = "" Then
-                MsgBox("You must enter a detected version" & vbCrLf & "If not automatically recognized", MsgBoxStyle.Critical, AcceptButton)
+                MsgBox("You must enter a detected version" & vbCrLf & "If not automatically recognized", MsgBoxStyle.Critical)
                 Exit Sub
             End If
 
@@ -229,7 +229,7 @@ Public Class TelvoRiar
         Catch
             ' Any exception stops the remaining steps. Steps already done, such as the backup or
             ' the setup run, are not rolled back.
-            MsgBox(Err.Description, MsgBoxStyle.Critical, AcceptButton)
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
         End Try
     End Sub
 
